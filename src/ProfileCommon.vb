@@ -1,0 +1,3 @@
+Public Class ProfileCommon
+    Inherits System.Web.Profile.ProfileBase
+End Class
