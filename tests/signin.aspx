@@ -1,0 +1,2 @@
+<%@ Page Language="VB" %>
+<% System.Web.Security.FormsAuthentication.SetAuthCookie("tester", False) %>
