@@ -8,9 +8,6 @@ Public Class MasterTests
 
     Private ReadOnly Client As New HttpClient(New HttpClientHandler With {.AllowAutoRedirect = False}) With {.BaseAddress = New Uri(Site.Url)}
 
-    Public Sub New(site As Site)
-    End Sub
-
     <Fact>
     Public Sub LoginPageShowsFullSiteAndYearButHidesLinksAndLogout()
         Dim html = Client.GetStringAsync("/mobile/obsalia/login.aspx").Result
