@@ -4,7 +4,7 @@ Imports System.Web.Configuration
 Partial Class mobile_obsalia_mobile
     Inherits System.Web.UI.MasterPage
 
-    Protected Sub mobile_lorvoza_mobile_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
+    Protected Sub mobile_obsalia_mobile_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
         lblFullSite.Text = "| <a href='/obsalia/login.aspx?mobile=0' style='color: #0169b2;'>Full Site</a>"
 
 
